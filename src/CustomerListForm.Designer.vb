@@ -150,7 +150,7 @@ Partial Class CustomerListForm
         Me.txtYubinBango.BgColor = System.Drawing.Color.White
         Me.txtYubinBango.CanCustomilze = True
         Me.txtYubinBango.FocusColor = System.Drawing.Color.LightBlue
-        Me.txtYubinBango.Group = CType(0, jp.pelrora.LabelPrintClient.Z01I01V01.Controls.GroupKey)
+        Me.txtYubinBango.Group = CType(1, jp.pelrora.LabelPrintClient.Z01I01V01.Controls.GroupKey)
         Me.txtYubinBango.GuideText = Nothing
         Me.txtYubinBango.HighLightText = True
         Me.txtYubinBango.ImeMode = System.Windows.Forms.ImeMode.Disable

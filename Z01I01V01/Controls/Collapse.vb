@@ -5,13 +5,14 @@ Namespace Controls
 
     ''' <summary>The +/- box of a CollapseGroupBox: IsPlus while the group is closed.</summary>
     Public Class CollapseBox
-        Inherits Label
+        Inherits Button
         Private _isPlus As Boolean
 
         Public Sub New()
-            Size = New Size(16, 14)
-            TextAlign = ContentAlignment.MiddleCenter
-            BorderStyle = BorderStyle.FixedSingle
+            Size = New Size(18, 16)
+            FlatStyle = FlatStyle.Flat
+            Padding = New Padding(0)
+            TabStop = False
             IsPlus = False
         End Sub
 

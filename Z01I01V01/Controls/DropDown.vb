@@ -18,11 +18,14 @@ Namespace Controls
                 Return Core.ReplaceNullValueAsString(SelectedValue, String.Empty)
             End Get
             Set(ByVal value As Object)
-                If Core.ReplaceNullValueAsString(value, String.Empty) = String.Empty Then
-                    SelectedIndex = If(Items.Count = 0, -1, 0)
-                Else
-                    SelectedValue = value
-                End If
+                ' No value chooses the blank item, where there is one.
+                SelectedIndex = -1
+                For i As Integer = 0 To Items.Count - 1
+                    If Core.ReplaceNullValueAsString(FilterItemOnProperty(Items(i), ValueMember), String.Empty) = Convert.ToString(value) Then
+                        SelectedIndex = i
+                        Exit For
+                    End If
+                Next
             End Set
         End Property
         Public Property BgColor As Color
