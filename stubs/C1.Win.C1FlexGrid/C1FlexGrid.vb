@@ -155,17 +155,21 @@ Public Class C1FlexGrid
         MyBase.OnCellFormatting(e)
     End Sub
 
-    Protected Overrides Sub OnCellParsing(ByVal e As DataGridViewCellParsingEventArgs)
-        Dim map As IDictionary = _cols(Columns(e.ColumnIndex).Name).DataMap
-        If map IsNot Nothing Then
-            For Each entry As DictionaryEntry In map
-                If entry.Value.Equals(e.Value) Then
-                    e.Value = entry.Key
-                    e.ParsingApplied = True
-                End If
-            Next
+    ''' <summary>A label typed into a column with a DataMap is stored as its code.</summary>
+    Protected Overrides Sub OnCellValueChanged(ByVal e As DataGridViewCellEventArgs)
+        If e.RowIndex >= 0 Then
+            Dim map As IDictionary = _cols(Columns(e.ColumnIndex).Name).DataMap
+            Dim cell As DataGridViewCell = MyBase.Rows(e.RowIndex).Cells(e.ColumnIndex)
+            If map IsNot Nothing AndAlso cell.Value IsNot Nothing AndAlso Not map.Contains(cell.Value.ToString()) Then
+                For Each entry As DictionaryEntry In map
+                    If entry.Value.Equals(cell.Value) Then
+                        cell.Value = entry.Key
+                        Return
+                    End If
+                Next
+            End If
         End If
-        MyBase.OnCellParsing(e)
+        MyBase.OnCellValueChanged(e)
     End Sub
 
     Protected Overrides Sub OnCurrentCellDirtyStateChanged(ByVal e As EventArgs)
