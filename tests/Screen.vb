@@ -28,7 +28,7 @@ Friend Class Screen
             ElseIf open IsNot Form AndAlso open.Visible AndAlso OnDialog IsNot Nothing Then
                 Dim handle As Action(Of Form) = OnDialog
                 OnDialog = Nothing
-                handle(open)
+                open.BeginInvoke(handle, open)
             End If
         Next
     End Sub
