@@ -95,7 +95,7 @@ Partial Public Class CustomerListForm
     Private Function GetCheckedKokyaku() As List(Of String)
         Dim list As New List(Of String)
         For i As Integer = 1 To frgGrid.Rows.Count - 1
-            If frgGrid.Item(i, "選択").ToString() = "1" Then
+            If CBool(frgGrid.Item(i, "選択")) Then
                 list.Add(frgGrid.Item(i, "kokyaku_long_seq").ToString())
             End If
         Next

@@ -17,7 +17,7 @@ Public Class GridTests
             screen.Form.chkAll.Checked = True
             Assert.Equal("選択件数：3", screen.Form.lblSelectedCnt.Text)
             screen.Form.chkAll.Checked = False
-            Assert.Equal({"0", "0", "0"}, screen.Column("選択"))
+            Assert.Equal({"False", "False", "False"}, screen.Column("選択"))
             Assert.False(screen.Button("ゴミ箱へ").Enabled)
         End Using
     End Sub

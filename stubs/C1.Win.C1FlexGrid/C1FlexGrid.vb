@@ -53,7 +53,7 @@ Public Class C1FlexGrid
 
     ''' <summary>
     ''' The columns, one a line: name,caption,width and, where needed, check (a check box column
-    ''' holding "1" or "0") or hidden.
+    ''' over "1" or "0") or hidden.
     ''' </summary>
     Public Property ColumnInfo As String
         Get
@@ -67,7 +67,7 @@ Public Class C1FlexGrid
                 Dim fields As String() = line.Trim().Split(","c)
                 Dim gridColumn As DataGridViewColumn
                 If fields.Contains("check") Then
-                    gridColumn = New DataGridViewCheckBoxColumn With {.TrueValue = "1", .FalseValue = "0"}
+                    gridColumn = New DataGridViewCheckBoxColumn With {.CellTemplate = New CheckCell, .TrueValue = "1", .FalseValue = "0"}
                 Else
                     gridColumn = New DataGridViewTextBoxColumn
                 End If
@@ -146,6 +146,7 @@ Public Class C1FlexGrid
         Next
     End Sub
 
+    ''' <summary>A column with a DataMap shows the labels of its codes.</summary>
     Protected Overrides Sub OnCellFormatting(ByVal e As DataGridViewCellFormattingEventArgs)
         Dim map As IDictionary = _cols(Columns(e.ColumnIndex).Name).DataMap
         If map IsNot Nothing AndAlso e.Value IsNot Nothing AndAlso map.Contains(e.Value.ToString()) Then
@@ -172,19 +173,26 @@ Public Class C1FlexGrid
         MyBase.OnCellValueChanged(e)
     End Sub
 
-    Protected Overrides Sub OnCurrentCellDirtyStateChanged(ByVal e As EventArgs)
-        ' A check box takes its new value at once, as in the grid this stands in for.
-        If TypeOf CurrentCell Is DataGridViewCheckBoxCell Then
-            CommitEdit(DataGridViewDataErrorContexts.Commit)
-        End If
-        MyBase.OnCurrentCellDirtyStateChanged(e)
-    End Sub
-
     Protected Overrides Function ProcessDialogKey(ByVal keyData As Keys) As Boolean
         If keyData = Keys.Enter AndAlso KeyActionEnter = KeyActionEnum.MoveAcross Then
             Return ProcessTabKey(keyData)
         End If
         Return MyBase.ProcessDialogKey(keyData)
+    End Function
+End Class
+
+''' <summary>
+''' A check box over the column's TrueValue and FalseValue in the data: its value is True or False.
+''' </summary>
+Friend Class CheckCell
+    Inherits DataGridViewCheckBoxCell
+
+    Protected Overrides Function GetValue(ByVal rowIndex As Integer) As Object
+        Return TrueValue.Equals(MyBase.GetValue(rowIndex))
+    End Function
+
+    Protected Overrides Function SetValue(ByVal rowIndex As Integer, ByVal value As Object) As Boolean
+        Return MyBase.SetValue(rowIndex, If(True.Equals(value) OrElse TrueValue.Equals(value), TrueValue, FalseValue))
     End Function
 End Class
 
