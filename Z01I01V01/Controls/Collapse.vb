@@ -9,7 +9,8 @@ Namespace Controls
         Private _isPlus As Boolean
 
         Public Sub New()
-            Size = New Size(18, 16)
+            Size = New Size(20, 18)
+            Font = New Font(Font.FontFamily, 7)
             FlatStyle = FlatStyle.Flat
             Padding = New Padding(0)
             TabStop = False

@@ -173,6 +173,14 @@ Public Class C1FlexGrid
         MyBase.OnCellValueChanged(e)
     End Sub
 
+    Protected Overrides Sub OnCellContentClick(ByVal e As DataGridViewCellEventArgs)
+        MyBase.OnCellContentClick(e)
+        ' A check box takes its new value at once, as in the grid this stands in for.
+        If e.RowIndex >= 0 AndAlso TypeOf CurrentCell Is DataGridViewCheckBoxCell Then
+            EndEdit()
+        End If
+    End Sub
+
     Protected Overrides Function ProcessDialogKey(ByVal keyData As Keys) As Boolean
         If keyData = Keys.Enter AndAlso KeyActionEnter = KeyActionEnum.MoveAcross Then
             Return ProcessTabKey(keyData)
