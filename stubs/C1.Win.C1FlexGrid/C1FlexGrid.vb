@@ -84,7 +84,7 @@ Public Class C1FlexGrid
     End Property
 
     ''' <summary>
-    ''' Styles as Name{BackColor:colour;ForeColor:colour;}, for Normal, Alternate, Highlight and Fixed.
+    ''' The styles' colours as Name{BackColor:colour;}, for Alternate, Highlight and Fixed.
     ''' </summary>
     Public Property StyleInfo As String
         Get
@@ -92,16 +92,9 @@ Public Class C1FlexGrid
         End Get
         Set(ByVal value As String)
             _styleInfo = value
-            For Each styleMatch As Match In Regex.Matches(value, "(\w+)\{([^}]*)\}")
+            For Each styleMatch As Match In Regex.Matches(value, "(\w+)\{BackColor:([^;}]+);?\}")
                 Dim style As CellStyle = CType(GetType(CellStyleCollection).GetProperty(styleMatch.Groups(1).Value).GetValue(Styles), CellStyle)
-                For Each setting As Match In Regex.Matches(styleMatch.Groups(2).Value, "(\w+):([^;]+)")
-                    Dim color As Color = Color.FromName(setting.Groups(2).Value.Trim())
-                    If setting.Groups(1).Value = "BackColor" Then
-                        style.BackColor = color
-                    Else
-                        style.ForeColor = color
-                    End If
-                Next
+                style.BackColor = Color.FromName(styleMatch.Groups(2).Value.Trim())
             Next
         End Set
     End Property
@@ -260,19 +253,17 @@ End Class
 
 Public Class CellStyleCollection
     Friend Sub New(ByVal grid As DataGridView)
-        Normal = New CellStyle(grid.DefaultCellStyle, False)
         Alternate = New CellStyle(grid.AlternatingRowsDefaultCellStyle, False)
         Highlight = New CellStyle(grid.DefaultCellStyle, True)
         Fixed = New CellStyle(grid.ColumnHeadersDefaultCellStyle, False)
     End Sub
 
-    Public ReadOnly Property Normal As CellStyle
     Public ReadOnly Property Alternate As CellStyle
     Public ReadOnly Property Highlight As CellStyle
     Public ReadOnly Property Fixed As CellStyle
 End Class
 
-''' <summary>A style of the grid; the highlight style is the selection colour of the normal one.</summary>
+''' <summary>A style of the grid; the highlight style is the selection colour of the cells.</summary>
 Public Class CellStyle
     Private ReadOnly _style As DataGridViewCellStyle
     Private ReadOnly _selection As Boolean
@@ -291,19 +282,6 @@ Public Class CellStyle
                 _style.SelectionBackColor = value
             Else
                 _style.BackColor = value
-            End If
-        End Set
-    End Property
-
-    Public Property ForeColor As Color
-        Get
-            Return If(_selection, _style.SelectionForeColor, _style.ForeColor)
-        End Get
-        Set(ByVal value As Color)
-            If _selection Then
-                _style.SelectionForeColor = value
-            Else
-                _style.ForeColor = value
             End If
         End Set
     End Property
