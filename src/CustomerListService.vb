@@ -32,6 +32,9 @@ Public Class CustomerListService
         If condition.Rows.Count > 0 Then
             ' Only the first row of condition supplies criteria; any further rows are ignored.
             _row = condition.AsEnumerable.ElementAtOrDefault(0)
+        Else
+            ' No criteria row: an empty one, so every check below finds no criteria.
+            _row = condition.NewRow()
         End If
 
         sql.Append(" SELECT                                                  ")

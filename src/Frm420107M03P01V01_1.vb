@@ -187,7 +187,7 @@ Public Class Frm420107M03P01V01_1
                     row = dt.NewRow()
                     row("com_member_id") = SystemContext.ComMemberID
                     row("com_pc_id") = SystemContext.ComPcID
-                    row("login_group_id") = SystemContext.LoginGroupID
+                    row("login_group_id") = If(SystemContext.CommonCust = CommonCustomer.Common, Space(1), SystemContext.LoginGroupID)
                     row("login_user_id") = SystemContext.LoginUserID
                     row("todoke_group_cd") = Me.txtGroupCD.Text
                     row("todoke_group_nm") = Me.cmbGroupNM.Text

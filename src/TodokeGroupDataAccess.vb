@@ -133,11 +133,9 @@ Public Class TodokeGroupDataAccess
         sbSqlDg.Append(" AND T070GrpDlivryPlcMst.del_kbn = '0'                           ")
         sbSqlDg.Append(" AND T070GrpDlivryPlcMst.com_member_id = " & SqlHelper.GetSqlCharForString(SystemContext.ComMemberID))
         sbSqlDg.Append(" AND T070GrpDlivryPlcMst.com_pc_id = " & SqlHelper.GetSqlCharForString(SystemContext.ComPcID))
-        ' Unlike the two queries above, this scope does not test CommonCust. It always filters
-        ' on the current LoginGroupID and adds the user filter only when that ID is a single
-        ' space.
-        sbSqlDg.Append(" AND T070GrpDlivryPlcMst.login_group_id = " & SqlHelper.GetSqlCharForString(SystemContext.LoginGroupID))
-        If SystemContext.LoginGroupID = Space(1) Then
+        ' The same scope as the two queries above.
+        sbSqlDg.Append(" AND T070GrpDlivryPlcMst.login_group_id = " & SqlHelper.GetSqlCharForString(If(SystemContext.CommonCust = CommonCustomer.Common, Space(1), SystemContext.LoginGroupID)))
+        If SystemContext.CommonCust = CommonCustomer.Common Then
             sbSqlDg.Append(" AND T070GrpDlivryPlcMst.login_user_id = " & SqlHelper.GetSqlCharForString(SystemContext.LoginUserID))
         End If
 

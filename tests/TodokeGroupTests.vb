@@ -67,4 +67,22 @@ Public Class TodokeGroupTests
         Assert.Equal({"G1", "True"}, codes)
         Assert.Equal(before, Rows())
     End Sub
+
+    <Fact>
+    Public Sub KeepsACommonBooksGroupsUnderTheOneSpaceKeyForALoginWithAGroup()
+        Using screen As New Screen()
+            SystemContext.LoginGroupID = "GRP1"
+            screen.OnDialog = Sub(form)
+                                  Dim dialog As Frm420107M03P01V01_1 = DirectCast(form, Frm420107M03P01V01_1)
+                                  dialog.txtGroupCD.Text = "G1"
+                                  dialog.cmbGroupNM.Text = "東京の取引先"
+                                  dialog.btnUpdate.PerformClick()
+                              End Sub
+            screen.Check(1, 2)
+            screen.Button("お届け先グループ設定").PerformClick()
+            Assert.Equal({"情報|お届けグループを登録しました。"}, screen.Messages)
+        End Using
+        Assert.Equal({"G1,東京の取引先," & abe & ",1", "G1,東京の取引先," & ito & ",0"}, Rows())
+        Assert.Equal(0L, Db.Query("SELECT COUNT(*) FROM T070GrpDlivryPlcMst WHERE login_group_id <> ' '").Rows(0)(0))
+    End Sub
 End Class
