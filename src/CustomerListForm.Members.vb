@@ -65,11 +65,20 @@ Partial Class CustomerListForm
     Friend WithEvents lblRowCnt As Z01I01V01.Controls.LabelEx '総件数
     Friend WithEvents lblSelectedCnt As Z01I01V01.Controls.LabelEx '選択件数
 
+    '------------------------------------------------------------------------------
+    ' メンバー変数宣言
+    '------------------------------------------------------------------------------
+    '　ゴミ箱チェック用フラグ
     Private gomiFlg As Boolean = False
+    '　ゴミ箱検索処理用フラグ
     Private gomiSerchFlg As Boolean = False
+    '　ロジック層インスタンス
     Private service As CustomerListService = Nothing
+    '　ファンクション層インスタンス
     Private _functions As DeliveryFormFunctions = Nothing
+    'ModeNo
     Private m_startMode As Integer = 0
+    'ていれー選択の場合　true
     Private SyukaSakiUser As Boolean = False
 
     Public Sub New()
