@@ -120,7 +120,7 @@ Partial Public Class CustomerListForm
         Me.rdoNothing.Checked = True
 
         '全選択時の背景色処理のため、背景色を指定する
-        Me.frgGrid.Styles.Highlight.BackColor = System.Drawing.Color.FromArgb(CType(CType(10, Byte), Integer), CType(CType(36, Byte), Integer), CType(CType(106, Byte), Integer))
+        Me.frgGrid.Styles.Highlight.BackColor = System.Drawing.Color.FromArgb(10, 36, 106)
 
         '初期表示時フォーカスセット
         txtKokyakuNM.SetFocus()
