@@ -113,12 +113,12 @@ Public Class CustomerListService
         sql.AppendLine(" AND com_member_id = " + SqlHelper.GetSqlCharForString(SystemContext.ComMemberID))
         sql.AppendLine(" AND com_pc_id = " + SqlHelper.GetSqlCharForString(SystemContext.ComPcID))
 
-        ' This scope block appears in every statement of this class. When CommonCust is 0, the
+        ' This scope block appears in every statement of this class. When CommonCust is Common, the
         ' book is per user: rows carry a single space as login_group_id and are filtered by
         ' user. Otherwise rows are shared by the whole login group, and login_user_id is not
         ' filtered. Keep every copy identical, or a user could see rows they cannot update or
         ' delete.
-        If SystemContext.CommonCust = 0 Then
+        If SystemContext.CommonCust = CommonCustomer.Common Then
             sql.AppendLine(" AND login_group_id = " + SqlHelper.GetSqlCharForString(Space(1)))
             sql.AppendLine(" AND login_user_id = " + SqlHelper.GetSqlCharForString(SystemContext.LoginUserID))
         Else
@@ -311,7 +311,7 @@ Public Class CustomerListService
         Sql.AppendLine(" AND T070CliMst.com_member_id = " + SqlHelper.GetSqlCharForString(SystemContext.ComMemberID))
         Sql.AppendLine(" AND T070CliMst.com_pc_id = " + SqlHelper.GetSqlCharForString(SystemContext.ComPcID))
 
-        If SystemContext.CommonCust = 0 Then
+        If SystemContext.CommonCust = CommonCustomer.Common Then
             Sql.AppendLine(" AND T070CliMst.login_group_id = " + SqlHelper.GetSqlCharForString(Space(1)))
             Sql.AppendLine(" AND T070CliMst.login_user_id = " + SqlHelper.GetSqlCharForString(SystemContext.LoginUserID))
         Else
@@ -352,7 +352,7 @@ Public Class CustomerListService
         Sql.AppendLine(" AND T070CliMst.com_member_id = " + SqlHelper.GetSqlCharForString(SystemContext.ComMemberID))
         Sql.AppendLine(" AND T070CliMst.com_pc_id = " + SqlHelper.GetSqlCharForString(SystemContext.ComPcID))
 
-        If SystemContext.CommonCust = 0 Then
+        If SystemContext.CommonCust = CommonCustomer.Common Then
             Sql.AppendLine(" AND T070CliMst.login_group_id = " + SqlHelper.GetSqlCharForString(Space(1)))
             Sql.AppendLine(" AND T070CliMst.login_user_id = " + SqlHelper.GetSqlCharForString(SystemContext.LoginUserID))
         Else
@@ -395,7 +395,7 @@ Public Class CustomerListService
         Sql.AppendLine(" AND T070CliMst.com_pc_id = " + SqlHelper.GetSqlCharForString(SystemContext.ComPcID))
 
         '共通得意先ＯＦＦ時
-        If SystemContext.CommonCust = 0 Then
+        If SystemContext.CommonCust = CommonCustomer.Common Then
             Sql.AppendLine(" AND T070CliMst.login_group_id = " + SqlHelper.GetSqlCharForString(Space(1)))
             Sql.AppendLine(" AND T070CliMst.login_user_id = " + SqlHelper.GetSqlCharForString(SystemContext.LoginUserID))
         Else
@@ -578,7 +578,7 @@ Public Class CustomerListService
         Sql.AppendLine(",del_kbn               = '0'                 ")
         ' The updating user is recorded in both modes. Only the group id depends on
         ' CommonCust, matching the scope used in the WHERE clause.
-        If SystemContext.CommonCust = 0 Then
+        If SystemContext.CommonCust = CommonCustomer.Common Then
             Sql.AppendLine(",koshin_login_group_id =" + SqlHelper.GetSqlCharForString(Space(1)))
             Sql.AppendLine(",koshin_login_user_id  =" + SqlHelper.GetSqlCharForString(SystemContext.LoginUserID))
         Else
@@ -590,7 +590,7 @@ Public Class CustomerListService
         Sql.AppendLine(" AND com_member_id  =" + SqlHelper.GetSqlCharForString(SystemContext.ComMemberID))
         Sql.AppendLine(" AND com_pc_id      =" + SqlHelper.GetSqlCharForString(SystemContext.ComPcID))
 
-        If SystemContext.CommonCust = 0 Then
+        If SystemContext.CommonCust = CommonCustomer.Common Then
             Sql.AppendLine(" AND login_group_id = " + SqlHelper.GetSqlCharForString(Space(1)))
             Sql.AppendLine(" AND login_user_id = " + SqlHelper.GetSqlCharForString(SystemContext.LoginUserID))
         Else
@@ -659,7 +659,7 @@ Public Class CustomerListService
         sql.AppendLine("AND com_member_id = " + SqlHelper.GetSqlCharForString(SystemContext.ComMemberID))
         sql.AppendLine("AND com_pc_id = " + SqlHelper.GetSqlCharForString(SystemContext.ComPcID))
 
-        If SystemContext.CommonCust = 0 Then
+        If SystemContext.CommonCust = CommonCustomer.Common Then
             sql.AppendLine(" AND login_group_id = " + SqlHelper.GetSqlCharForString(Space(1)))
             sql.AppendLine(" AND login_user_id = " + SqlHelper.GetSqlCharForString(SystemContext.LoginUserID))
         Else
