@@ -469,8 +469,6 @@ Public Class CustomerListService
         Dim query As PreparedQuery = Nothing
 
         Try
-            Sql = New StringBuilder
-
             Sql.AppendLine(" INSERT INTO T070WrkTblFwdDat ")
             Sql.AppendLine(" (                            ")
 

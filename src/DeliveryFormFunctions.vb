@@ -48,7 +48,7 @@ Public Class DeliveryFormFunctions
     Public Function GetComboHashFromTwoCodes(ByVal codeNM_1 As String, ByVal codeNM_2 As String) As Dictionary(Of String, String)
 
         Dim hash As Dictionary(Of String, String) = New Dictionary(Of String, String)
-        Dim reDt As DataTable = New DataTable
+        Dim reDt As DataTable
         Dim i As Integer = 0
 
         '高機能コード
@@ -58,7 +58,6 @@ Public Class DeliveryFormFunctions
         Next
 
         '個装コード（高機能コードにない場合のみ追加）
-        reDt = New DataTable
         ' The first list must be fully loaded before this one, because the ContainsKey test
         ' below decides precedence.
         reDt = jp.pelrora.LabelPrintClient.Z01I01V01.Entity.T070CodMst.GetCodeList(codeNM_2)
@@ -81,7 +80,7 @@ Public Class DeliveryFormFunctions
     Public Function GetComboHashAllFirstThenCode(ByVal codeNM_1 As String, ByVal codeNM_2 As String) As Dictionary(Of String, String)
 
         Dim hash As Dictionary(Of String, String) = New Dictionary(Of String, String)
-        Dim reDt As DataTable = New DataTable
+        Dim reDt As DataTable
         Dim i As Integer = 0
 
         '高機能コード
@@ -91,7 +90,6 @@ Public Class DeliveryFormFunctions
         Next
 
         '個装コード（高機能コードにない場合のみ追加）
-        reDt = New DataTable
         reDt = jp.pelrora.LabelPrintClient.Z01I01V01.Entity.T070CodMst.GetCodeList(codeNM_2)
         For i = 0 To reDt.Rows.Count - 1
             If Not hash.ContainsKey(jp.pelrora.LabelPrintClient.Z01I01V01.Utility.Core.ReplaceNullValueAsString(reDt.Rows(i).Item("code_no"), String.Empty).Trim) Then

@@ -27,12 +27,9 @@ Public Class TodokeGroupDataAccess
     Public Function GetTodokeGroupList() As DataTable
 
         Dim dtReturn As DataTable = New DataTable
-        Dim drDetail As DataRow = Nothing
-        drDetail = Nothing
         '配達顧客配達場所グループマスタ
         Dim preQuery As PreparedQuery = Nothing
         Dim sbSqlDg As StringBuilder = New StringBuilder()
-        preQuery = Nothing
         ' DISTINCT collapses the many customer rows of one group into a single code/name pair.
         sbSqlDg.Append(" SELECT  DISTINCT                                                ")
         sbSqlDg.Append(" T070GrpDlivryPlcMst.todoke_group_cd as [todoke_group_cd]        ")
@@ -74,12 +71,9 @@ Public Class TodokeGroupDataAccess
     Public Function IsGroupExist(ByVal dAccess As DataAccess, ByVal todoke_group_cd As String, ByVal todoke_group_nm As String, kokyaku_long_cd As String) As Boolean
 
         Dim row As DataRow = Nothing
-        Dim drParameter As DataRow = Nothing
-        drParameter = Nothing
 
         Dim preQuery As PreparedQuery = Nothing
         Dim sbSqlDg As StringBuilder = New StringBuilder()
-        preQuery = Nothing
         sbSqlDg.Append(" SELECT  COUNT(1) as [cnt]                                       ")
         sbSqlDg.Append(" FROM T070GrpDlivryPlcMst                                        ")
         sbSqlDg.Append(" WHERE 1=1                                                       ")
@@ -123,7 +117,6 @@ Public Class TodokeGroupDataAccess
     Public Sub UpdateGroup(ByVal dAccess As DataAccess, ByVal todoke_group_cd As String, ByVal todoke_group_nm As String, kokyaku_long_cd As String)
         Dim preQuery As PreparedQuery = Nothing
         Dim sbSqlDg As StringBuilder = New StringBuilder()
-        preQuery = Nothing
         sbSqlDg.Append(" UPDATE  T070GrpDlivryPlcMst                                     ")
         sbSqlDg.Append(" SET                                                             ")
         sbSqlDg.Append(" koshin_login_group_id = " & SqlHelper.GetSqlCharForString(SystemContext.LoginGroupID))
